@@ -32,7 +32,7 @@ Public Class Functions
     End Enum
 
     Public Shared Sub compressFile(sourcePath As String, destinationPath As String, level As ZipLevels)
-
+        compressFileZIP(sourcePath, destinationPath, level)
     End Sub
 
     Public Shared Sub tarFiles(sourceFiles() As String, tarFile As String)

@@ -1171,9 +1171,11 @@ bogus:
                 Dim distributorid As String
                 Try
                     distributorid = dgvTasks.Rows(rowselected).Cells("distributor").Value
+                    tsslDistributor.Text = ""
                     Dim row As DataRow
                     For Each row In dsDistributors.Tables(0).Rows
                         If row("id") = distributorid Then
+                            tsslDistributor.Text = "Distributor: " & row("name")
                             Exit For
                         End If
                     Next
