@@ -388,6 +388,14 @@ bogus:
         CurrentMode = Mode.Tasks
     End Sub
 
+    ''' <summary>
+    ''' Under Mono the grid builds its columns anew when its handle is created, so the column setup
+    ''' of the mode that the constructor loaded is applied again here.
+    ''' </summary>
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        CurrentMode = CurrentMode
+    End Sub
+
     Private Sub startLogin()
         LoginForm1.ShowDialog()
         login(LoginForm1.Username, LoginForm1.Password)
@@ -468,28 +476,28 @@ bogus:
             Case Mode.Stock
                 btnStock.Font = New Font(btnStock.Font, FontStyle.Bold)
                 If dsStock.Tables.Count > 0 Then
-                    _view = dsStock.Tables(0).AsDataView()
+                    _view = New DataView(dsStock.Tables(0))
                     dgvTasks.DataSource = (_view)
                     loadStock()
                 End If
             Case Mode.Orders
                 btnOrders.Font = New Font(btnOrders.Font, FontStyle.Bold)
                 If dsOrders.Tables.Count > 0 Then
-                    _view = dsOrders.Tables(0).AsDataView()
+                    _view = New DataView(dsOrders.Tables(0))
                     dgvTasks.DataSource = (_view)
                     loadOrders()
                 End If
             Case Mode.Payments
                 btnPayments.Font = New Font(btnPayments.Font, FontStyle.Bold)
                 If dsPayments.Tables.Count > 0 Then
-                    _view = dsPayments.Tables(0).AsDataView()
+                    _view = New DataView(dsPayments.Tables(0))
                     dgvTasks.DataSource = (_view)
                     loadPayments()
                 End If
             Case Mode.Tasks
                 btnTasks.Font = New Font(btnTasks.Font, FontStyle.Bold)
                 If dsTasks.Tables.Count > 0 Then
-                    _view = dsTasks.Tables(0).AsDataView()
+                    _view = New DataView(dsTasks.Tables(0))
                     dgvTasks.DataSource = (_view)
                     loadTasks()
                 End If
@@ -528,7 +536,7 @@ bogus:
     ''' </summary>
     Private Sub initView()
         Try
-            _view = dsTasks.Tables(0).AsDataView
+            _view = New DataView(dsTasks.Tables(0))
         Catch ex As Exception
 
         End Try
@@ -562,7 +570,7 @@ bogus:
             dsManufacturers.ReadXml(Functions.GetHomeDirectory() & "/manufacturers.xml")
 
             Dim manudv As DataView
-            manudv = dsManufacturers.Tables(0).AsDataView()
+            manudv = New DataView(dsManufacturers.Tables(0))
             manudv.RowFilter = ""
             cbManufacturers.DataSource = manudv
             cbManufacturers.DisplayMember = "name"
@@ -584,7 +592,7 @@ bogus:
             dsStores.ReadXml(Functions.GetHomeDirectory() & "/stores.xml")
 
             Dim lsdv As DataView
-            lsdv = dsStores.Tables(0).AsDataView()
+            lsdv = New DataView(dsStores.Tables(0))
             lsdv.RowFilter = ""
             cbStores.DataSource = lsdv
             cbStores.DisplayMember = "Name"
@@ -811,6 +819,8 @@ bogus:
                         CurrentMode = Mode.Orders
                     Else
                         dgvTasks.Rows(e.RowIndex).Cells("distributor").Value = DistributorSelected
+                        ' Commits the row, which Mono would otherwise roll back when the new row is entered.
+                        dgvTasks.Rows(e.RowIndex).DataBoundItem.EndEdit()
                     End If
 
                     dgvTasks.Update()
@@ -1092,6 +1102,8 @@ bogus:
     ''' visible.
     ''' </summary>
     Private Sub dgvTasks_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvTasks.UserAddedRow
+        ' Mono raises this as soon as the new row is entered, also before that row is added.
+        If Not dgvTasks.Rows(e.Row.Index - 1).DataBoundItem.IsNew Then Exit Sub
         dgvTasks.Rows(e.Row.Index - 1).Cells("store").Value = cbStores.Items(cbStores.SelectedIndex).row.item("id")
         dgvTasks.Rows(e.Row.Index - 1).Cells("manufacturer").Value = cbManufacturers.Items(cbManufacturers.SelectedIndex).row.item("id")
         If CurrentMode = Mode.Orders Then
