@@ -1023,10 +1023,10 @@ bogus:
     End Sub
 
     ''' <summary>
-    ''' RowValidated reports the column of the current cell, so only that one column of the row is
-    ''' normalized.
+    ''' Mono raises no RowValidated, so this runs on CellEndEdit. It reports the column of the edited
+    ''' cell, so only that one column of the row is normalized.
     ''' </summary>
-    Private Sub dgvTasks_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTasks.RowValidated
+    Private Sub dgvTasks_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTasks.CellEndEdit
         tmpdump()
 
         If dgvTasks.Columns(e.ColumnIndex).DataPropertyName = "actual_price" Then
