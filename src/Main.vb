@@ -1102,8 +1102,9 @@ bogus:
     ''' visible.
     ''' </summary>
     Private Sub dgvTasks_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvTasks.UserAddedRow
-        ' Mono raises this as soon as the new row is entered, also before that row is added.
-        If Not dgvTasks.Rows(e.Row.Index - 1).DataBoundItem.IsNew Then Exit Sub
+        ' Mono raises this as soon as the new row is entered, also while the row above is an old one.
+        Dim added = TryCast(dgvTasks.Rows(e.Row.Index - 1).DataBoundItem, DataRowView)
+        If added Is Nothing OrElse Not added.IsNew Then Exit Sub
         dgvTasks.Rows(e.Row.Index - 1).Cells("store").Value = cbStores.Items(cbStores.SelectedIndex).row.item("id")
         dgvTasks.Rows(e.Row.Index - 1).Cells("manufacturer").Value = cbManufacturers.Items(cbManufacturers.SelectedIndex).row.item("id")
         If CurrentMode = Mode.Orders Then
