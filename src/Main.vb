@@ -953,9 +953,11 @@ bogus:
 
     Dim _exitGracefully As Boolean = False
     ''' <summary>
-    ''' The assigned value is ignored, and every assignment acts at once. Once True is stored, a
-    ''' later assignment exits directly. Otherwise the user is asked to save: Yes saves and exits,
-    ''' No exits without saving, and Cancel leaves the flag False.
+    ''' The assigned value is ignored, and every assignment acts at once. Once True is stored, the
+    ''' exit is under way, and a later assignment, from closing or disposing the form, does nothing:
+    ''' under Mono, Application.Exit called again from there would start over without end.
+    ''' Otherwise the user is asked to save: Yes saves and exits, No exits without saving, and
+    ''' Cancel leaves the flag False.
     ''' </summary>
     Public Property exitGracefully() As Boolean
         Get
@@ -964,7 +966,7 @@ bogus:
         Set(ByVal aValue As Boolean)
             Functions.printStackTrace()
             If _exitGracefully Then
-                Application.Exit()
+                ' The exit is under way.
             Else
                 Dim dr As DialogResult = MessageBox.Show("Vor dem beenden speichern?", "Speichern?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Select Case dr
