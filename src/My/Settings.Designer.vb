@@ -26,6 +26,17 @@ Namespace My
 #End If
 #End Region
 
+        ''' <summary>
+        ''' Mono writes a setting that was never read as an empty value, so each one is read and set
+        ''' before the save.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 
