@@ -308,6 +308,7 @@ Public Class Synchronize
     ''' <remarks></remarks>
     Public Sub afterFormLoaded()
         If My.Settings.AutoStartSyncAfterFormLoaded Then
+            btnSync.PerformClick()
         End If
 
     End Sub
