@@ -15,7 +15,7 @@ Public Class Logger
     Public Shared Sub log(ByVal level As LogLevel, ByVal message As String)
         SyncLock lockObject
             Try
-                Functions.createDirectoryAndCheckIfCreated(Functions.GetHomeDirectory())
+                Directory.CreateDirectory(Functions.GetHomeDirectory())
                 File.AppendAllText(Functions.GetHomeDirectory() & "/log.txt", Date.Now & " " & level.ToString & " " & message & Environment.NewLine)
             Catch ex As Exception
                 Console.WriteLine(message)
