@@ -54,14 +54,14 @@ Public Class Functions
                 ' name give duplicate entries.
                 tmpEntry.Name = Path.GetFileName(tmpEntry.Name)
                 tarOutputStream.PutNextEntry(tmpEntry)
-                Dim tmpFileStream As New FileStream(sourceFile, FileMode.Open)
-                ' CInt limits each file to the Integer range of about 2 GB.
-                Dim tmpBytesToFile As Byte() = New Byte(CInt(tmpFileStream.Length) - 1) {}
-                tmpFileStream.Read(tmpBytesToFile, 0, tmpFileStream.Length)
-                For Each b As Byte In tmpBytesToFile
-                    tarOutputStream.WriteByte(b)
-                Next
-                tmpFileStream.Close()
+                Using tmpFileStream As New FileStream(sourceFile, FileMode.Open)
+                    ' CInt limits each file to the Integer range of about 2 GB.
+                    Dim tmpBytesToFile As Byte() = New Byte(CInt(tmpFileStream.Length) - 1) {}
+                    tmpFileStream.Read(tmpBytesToFile, 0, tmpFileStream.Length)
+                    For Each b As Byte In tmpBytesToFile
+                        tarOutputStream.WriteByte(b)
+                    Next
+                End Using
                 tarOutputStream.CloseEntry()
             Next
             finished = True
@@ -69,21 +69,20 @@ Public Class Functions
             errorMessage = ex.Message
             stackTrace = ex.StackTrace
         End Try
-        ' The streams are closed even after a failed entry, so a partial archive may remain on
-        ' disk.
+        ' The streams are closed even after a failed entry; the error is then thrown, so a partial
+        ' archive left on disk is not taken for a whole one.
         tarOutputStream.Close()
         fileStream.Close()
+        If Not finished Then
+            Throw New IOException("could not write " + tarFile + ": " + errorMessage + vbNewLine + stackTrace)
+        End If
     End Sub
 
     Public Shared Sub compressFileGZIP(sourcePath As String, destinationPath As String)
-        Dim sr As New StreamReader(sourcePath)
-        Dim data As String = sr.ReadToEnd()
-        sr.Close()
-
         Dim fileStream As New FileStream(destinationPath, FileMode.Create)
         Dim zipStream As New ICSharpCode.SharpZipLib.GZip.GZipOutputStream(fileStream)
-        ' The archive holds UTF-8 bytes even when the source file used another encoding.
-        Dim byteData() As Byte = Encoding.UTF8.GetBytes(data)
+        ' The archive holds the file's bytes as they are, text or binary.
+        Dim byteData() As Byte = File.ReadAllBytes(sourcePath)
         zipStream.Write(byteData, 0, byteData.Length)
         zipStream.Close()
 
@@ -92,9 +91,7 @@ Public Class Functions
     Public Shared Sub compressFileZIP(sourcePath As String, destinationPath As String, level As ZipLevels)
 
 
-        Dim sr As New StreamReader(sourcePath)
-        Dim data As String = sr.ReadToEnd()
-        sr.Close()
+        Dim data() As Byte = File.ReadAllBytes(sourcePath)
 
         ' The entry is always named data.xml, whatever the source file is called.
         Dim ze As New ZipEntry("data.xml")
@@ -102,7 +99,7 @@ Public Class Functions
         ' The enum value is passed as the deflate level 0 to 9; 0 stores the data uncompressed.
         outZipStream.SetLevel(level)
         outZipStream.PutNextEntry(ze)
-        outZipStream.Write(Encoding.UTF8.GetBytes(data), 0, Encoding.UTF8.GetBytes(data).Length)
+        outZipStream.Write(data, 0, data.Length)
 
         outZipStream.Finish()
         ' Closing also closes the file stream created by File.Create.
@@ -183,10 +180,8 @@ Public Class Functions
             Dim ze As New ZipEntry(System.IO.Path.GetFileName(sourcePath))
             outZipStream.PutNextEntry(ze)
 
-            Dim sr As New StreamReader(sourcePath)
-            Dim data As String = sr.ReadToEnd()
-            sr.Close()
-            outZipStream.Write(Encoding.UTF8.GetBytes(data), 0, Encoding.UTF8.GetBytes(data).Length)
+            Dim data() As Byte = File.ReadAllBytes(sourcePath)
+            outZipStream.Write(data, 0, data.Length)
         Next
         outZipStream.Finish()
         DirectCast(outZipStream, ICSharpCode.SharpZipLib.Zip.Compression.Streams.DeflaterOutputStream).Close()
@@ -243,6 +238,7 @@ Public Class Functions
             Return byteArray
         End If
 
+        filecontents.Close()
         Return Nothing
     End Function
 
@@ -368,22 +364,22 @@ Public Class Functions
         Dim myHttpWebRequest As HttpWebRequest = DirectCast(WebRequest.Create(url), HttpWebRequest)
         myHttpWebRequest.Method = "GET"
         Dim response As HttpWebResponse = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
-        Dim stream As Stream = response.GetResponseStream()
-        ' Holds 513 bytes, of which at most 512 are used per read.
-        Dim buffer(512) As Byte
+        Using stream As Stream = response.GetResponseStream()
+            ' Holds 513 bytes, of which at most 512 are used per read.
+            Dim buffer(512) As Byte
 
-        Dim fileStream As New FileStream(filename, FileMode.CreateNew)
-        Dim bytesConstained As Integer = 0
-        bytesConstained = stream.Read(buffer, 0, 512)
-        Dim recievedString As String = ""
-        While (bytesConstained > 0)
-            fileStream.Write(buffer, 0, bytesConstained)
+            Using fileStream As New FileStream(filename, FileMode.CreateNew)
+                Dim bytesConstained As Integer = 0
+                bytesConstained = stream.Read(buffer, 0, 512)
+                Dim recievedString As String = ""
+                While (bytesConstained > 0)
+                    fileStream.Write(buffer, 0, bytesConstained)
 
-            bytesConstained = stream.Read(buffer, 0, 512)
-        End While
+                    bytesConstained = stream.Read(buffer, 0, 512)
+                End While
 
-        fileStream.Close()
-        stream.Close()
+            End Using
+        End Using
 
 
     End Sub

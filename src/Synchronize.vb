@@ -89,7 +89,7 @@ Public Class Synchronize
             End If
         Catch ex As Exception
             syncLog("FATAL SYNC ERROR: could not login and/or fetch instructions from " + url + ": " + ex.ToString)
-
+            RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
         End Try
         bgwStartSync.Abort()
 
@@ -107,8 +107,10 @@ Public Class Synchronize
             Case DialogResult.Yes
                 'pass
             Case DialogResult.Cancel
+                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
             Case DialogResult.No
+                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
 
         End Select
@@ -129,6 +131,7 @@ Public Class Synchronize
             scheduledDownloads = Functions.downloadURLByHTTPGetAndReturn(url)
             syncLog("Successfully logged in and fetched instructions")
             Dim rowCount = 0
+            Dim failed As Boolean = False
             For Each row As System.Data.DataRow In scheduledDownloads.Tables(0).Rows
                 rowCount += 1
                 updateprogress(rowCount)
@@ -144,11 +147,14 @@ Public Class Synchronize
                     Functions.downloadURLByHTTPGetAndWriteFile(url, Functions.GetHomeDirectory + "/" + filename)
                     syncLog("successfully downloaded " + url + " to file " + Functions.GetHomeDirectory + "/" + filename)
                 Catch ex As Exception
-                    syncLog("FATAL SYNC ERROR: could not download " + url + " to file " + filename)
+                    failed = True
+                    syncLog("FATAL SYNC ERROR: could not download " + url + " to file " + filename + ": " + ex.Message)
                 End Try
             Next
-            syncLog("Successfully finished sync process")
-            synargs.syncStatus = SynchronizeEventArgs.syncStati.successful
+            If Not failed Then
+                syncLog("Successfully finished sync process")
+                synargs.syncStatus = SynchronizeEventArgs.syncStati.successful
+            End If
         Catch ex As Exception
             syncLog("FATAL SYNC ERROR: could not login and/or fetch instructions from " + url + ": " + ex.ToString)
         End Try
@@ -161,8 +167,10 @@ Public Class Synchronize
             Case DialogResult.Yes
                 'pass
             Case DialogResult.Cancel
+                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
             Case DialogResult.No
+                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
 
         End Select
@@ -223,7 +231,7 @@ Public Class Synchronize
             Me.Invoke(d, New Object() {message})
 
         Else
-            Me.lbSynchronize.Text = message
+            Me.lbSynchronize.Text = message + vbNewLine + Me.lbSynchronize.Text
         End If
     End Sub
 
@@ -232,7 +240,7 @@ Public Class Synchronize
             message = message.Replace(My.Settings.Passwort, "***")
         End If
         Dim s = Date.Now & " " & message
-        setSynchronizeText(s + vbNewLine + lbSynchronize.Text)
+        setSynchronizeText(s)
         Logger.log(Logger.LogLevel.SyncLog, s)
         setLblCurrentTask(message)
     End Sub
@@ -274,6 +282,8 @@ Public Class Synchronize
         setButtonEnabled(True)
         If e.syncStatus = SynchronizeEventArgs.syncStati.successful Then
             Me.BeginInvoke(New MethodInvoker(AddressOf loadHookIcon))
+        Else
+            Me.BeginInvoke(New MethodInvoker(AddressOf loadNothingIcon))
         End If
 
         If e.Message <> "" Then

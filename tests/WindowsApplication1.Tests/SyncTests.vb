@@ -56,6 +56,14 @@ Public Class SyncTests
         Assert.Equal(File.ReadAllBytes(Path.Combine(portalFolder, "tasks.xml")), File.ReadAllBytes(Path.Combine(home, "tasks.xml")))
         Assert.Equal("Regal auffüllen", My.Forms.Main.dgvTasks.Rows(0).Cells("headline").Value)
         Assert.Contains("Successfully finished sync process", sync.lbSynchronize.Text)
+        ' A file that cannot be written fails the sync.
+        File.Delete(Path.Combine(home, "stock.xml"))
+        Directory.CreateDirectory(Path.Combine(home, "stock.xml"))
+        Assert.Equal(SynchronizeEventArgs.syncStati.completed, Run(sync, "startDownSync").syncStatus)
+        ' No at the question ends the sync, so that it can be started again.
+        Dim ended As SynchronizeEventArgs = Nothing
+        AnswerMessageBox(DialogResult.No, Sub() ended = Run(sync, "download"))
+        Assert.NotNull(ended)
     End Sub
 
     <Fact>
@@ -66,6 +74,14 @@ Public Class SyncTests
         Assert.Equal(SynchronizeEventArgs.syncStati.successful, Run(sync, "startUpSync").syncStatus)
         Assert.Contains("gemacht", File.ReadAllText(Path.Combine(portalFolder, "tasks.xml")))
         Assert.Contains("succesfully fininished upload", sync.lbSynchronize.Text)
+        ' Without payments.xml nothing is uploaded, and the sync ends as failed.
+        My.Forms.Main.dgvTasks.Rows(0).Cells("comment_rep").Value = "nochmal"
+        My.Forms.Main.btnSaveAll.PerformClick()
+        File.Delete(Path.Combine(Functions.GetHomeDirectory(), "payments.xml"))
+        Dim ended As SynchronizeEventArgs = Nothing
+        AnswerMessageBox(DialogResult.Yes, Sub() ended = Run(sync, "startSyncThread"))
+        Assert.Equal(SynchronizeEventArgs.syncStati.completed, ended.syncStatus)
+        Assert.DoesNotContain("nochmal", File.ReadAllText(Path.Combine(portalFolder, "tasks.xml")))
     End Sub
 
     <Fact>
@@ -74,6 +90,7 @@ Public Class SyncTests
         Dim tasks = File.ReadAllText(Path.Combine(Functions.GetHomeDirectory(), "tasks.xml"))
         Run(sync, "startDownSync")
         Assert.Contains("Benutzername oder Passwort falsch", sync.lbSynchronize.Text)
+        Assert.NotNull(Run(sync, "startSyncThread"))
         Assert.DoesNotContain("xyz123", sync.lbSynchronize.Text)
         Assert.Equal(tasks, File.ReadAllText(Path.Combine(Functions.GetHomeDirectory(), "tasks.xml")))
         My.Settings.Username = ""
