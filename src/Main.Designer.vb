@@ -589,7 +589,7 @@ Partial Class Main
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.cbStores.DataSource = Me.BindingSource1
-        Me.cbStores.DisplayMember = """Datensatz"""
+        Me.cbStores.DisplayMember = "name"
         Me.cbStores.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cbStores.FormattingEnabled = True
         Me.cbStores.Location = New System.Drawing.Point(3, 3)

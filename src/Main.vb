@@ -110,6 +110,7 @@ Public Class Main
                     Dim manuRow As DataRowView
                     Dim storeRow As DataRowView
                     Dim row As DataRow
+                    If cbManufacturers.SelectedIndex < 0 Then Return True
                     For Each row In dsOrders.Tables(0).Rows
                         manuRow = cbManufacturers.Items(cbManufacturers.SelectedIndex)
                         ' Rows with a null manufacturer are skipped, so they never count toward
@@ -788,7 +789,7 @@ bogus:
         If CurrentMode = Mode.Orders Then
 
             updateDistributorInStautsBar()
-            If e.ColumnIndex = dgvTasks.Columns("distributor").Index Then
+            If e.ColumnIndex = dgvTasks.Columns("distributor").Index AndAlso e.RowIndex >= 0 Then
                 If Distributors.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' With adding allowed, the last grid row is the empty new-row placeholder.
                     ' Choosing a distributor there builds a full table row in column order:
@@ -1035,11 +1036,11 @@ bogus:
             Dim row As DataGridViewRow = dgvTasks.Rows(e.RowIndex)
 
             Try
-                ' The price is parsed with the current culture and rewritten with two decimals in
-                ' de-DE, e.g. 4.5 becomes "4,50". Unparseable text is cleared to "", which
-                ' isStockStillOpen then counts as open.
+                ' The price is parsed and rewritten with two decimals in the current culture, so a
+                ' later edit reads it back the same; under de-DE 4,5 becomes "4,50". Unparseable
+                ' text is cleared to "", which isStockStillOpen then counts as open.
                 Dim p As Double = Double.Parse(row.Cells(e.ColumnIndex).Value)
-                row.Cells(e.ColumnIndex).Value = p.ToString("F", System.Globalization.CultureInfo.CreateSpecificCulture("de-DE"))
+                row.Cells(e.ColumnIndex).Value = p.ToString("F")
             Catch ex As Exception
                 row.Cells(e.ColumnIndex).Value = ""
             End Try

@@ -70,7 +70,7 @@ Public Class MainTests
     End Sub
 
     <Theory>
-    <InlineData("actual_price", "4.5", "4,50")>
+    <InlineData("actual_price", "4.5", "4.50")>
     <InlineData("actual_price", "vier", "")>
     <InlineData("stock", " 07 ", "7")>
     <InlineData("stock", "2.5", "")>
@@ -82,6 +82,11 @@ Public Class MainTests
         m.dgvTasks.CurrentCell = m.dgvTasks.Rows(0).Cells(column)
         m.dgvTasks.BeginEdit(True)
         m.dgvTasks.EditingControl.Text = typed
+        m.dgvTasks.CurrentCell = m.dgvTasks.Rows(1).Cells(column)
+        Assert.Equal(kept, m.dgvTasks.Rows(0).Cells(column).Value)
+        ' Edited again without a change, the cell keeps its value.
+        m.dgvTasks.CurrentCell = m.dgvTasks.Rows(0).Cells(column)
+        m.dgvTasks.BeginEdit(True)
         m.dgvTasks.CurrentCell = m.dgvTasks.Rows(1).Cells(column)
         Assert.Equal(kept, m.dgvTasks.Rows(0).Cells(column).Value)
     End Sub
@@ -128,6 +133,13 @@ Public Class MainTests
         Dim added = Table(m).Rows(Table(m).Rows.Count - 1)
         Assert.Equal({"1", "1", "1", Date.Now.ToString("d")}, {added("manufacturer"), added("store"), added("distributor"), added("date_ordered")})
         Assert.Equal(3, m.dgvTasks.Rows.Count)
+        ' A click on the column header, which Windows Forms raises with row -1 and Mono not at all,
+        ' opens no choice and changes no order.
+        Dim header As New DataGridViewCellEventArgs(m.dgvTasks.Columns("distributor").Index, -1)
+        WhenOpen("Distributors", Sub(f) CType(f.Controls("OK_Button"), Button).PerformClick(),
+                 Sub() GetType(Main).GetMethod("dgvTasks_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, {m.dgvTasks, header}))
+        Assert.Equal(3, m.dgvTasks.Rows.Count)
+        Assert.Equal("2", m.dgvTasks.Rows(0).Cells("distributor").Value)
     End Sub
 
     <Fact>
