@@ -12,6 +12,6 @@ Module Checked
         Return value.ToString()
     End Function
     Public Function CheckedValue(value As Integer) As Integer
-        Return CInt(value)
+        Return value
     End Function
 End Module

@@ -38,15 +38,8 @@ Public Class Functions
     Public Shared Sub tarFiles(sourceFiles() As String, tarFile As String)
         Dim finished As Boolean = False
         Dim errorMessage, stackTrace As String
-        Dim i As Integer
-        Dim tarFiles_length As Integer = sourceFiles.Length
-        For i = 0 To tarFiles_length
-
-        Next
-        finished = False
         Dim fileStream As New FileStream(tarFile, FileMode.Create, FileAccess.ReadWrite)
         Dim tarOutputStream As New ICSharpCode.SharpZipLib.Tar.TarOutputStream(fileStream)
-        Dim tarEntry As New ICSharpCode.SharpZipLib.Tar.TarEntry(New ICSharpCode.SharpZipLib.Tar.TarHeader())
         Try
             For Each sourceFile As String In sourceFiles
                 Dim tmpEntry As ICSharpCode.SharpZipLib.Tar.TarEntry = ICSharpCode.SharpZipLib.Tar.TarEntry.CreateEntryFromFile(sourceFile)
@@ -103,7 +96,7 @@ Public Class Functions
 
         outZipStream.Finish()
         ' Closing also closes the file stream created by File.Create.
-        DirectCast(outZipStream, ICSharpCode.SharpZipLib.Zip.Compression.Streams.DeflaterOutputStream).Close()
+        outZipStream.Close()
     End Sub
 
     Public Shared Function fileGetContentsCompressed(fullpath As String) As String
@@ -184,7 +177,7 @@ Public Class Functions
             outZipStream.Write(data, 0, data.Length)
         Next
         outZipStream.Finish()
-        DirectCast(outZipStream, ICSharpCode.SharpZipLib.Zip.Compression.Streams.DeflaterOutputStream).Close()
+        outZipStream.Close()
 
     End Sub
 
@@ -369,13 +362,11 @@ Public Class Functions
             Dim buffer(512) As Byte
 
             Using fileStream As New FileStream(filename, FileMode.CreateNew)
-                Dim bytesConstained As Integer = 0
-                bytesConstained = stream.Read(buffer, 0, 512)
-                Dim recievedString As String = ""
-                While (bytesConstained > 0)
-                    fileStream.Write(buffer, 0, bytesConstained)
+                Dim bytesContained As Integer = stream.Read(buffer, 0, 512)
+                While (bytesContained > 0)
+                    fileStream.Write(buffer, 0, bytesContained)
 
-                    bytesConstained = stream.Read(buffer, 0, 512)
+                    bytesContained = stream.Read(buffer, 0, 512)
                 End While
 
             End Using
