@@ -281,22 +281,22 @@ bogus:
 
 
         If StillOpen(Mode.Orders) Then
-            tsddbOrders.Image = (My.Resources.haltico)
+            tsddbOrders.Image = My.Resources.haltico
         Else
             tsddbOrders.Image = My.Resources.hookico1
         End If
         If StillOpen(Mode.Payments) Then
-            tsddbPayments.Image = (My.Resources.haltico)
+            tsddbPayments.Image = My.Resources.haltico
         Else
             tsddbPayments.Image = My.Resources.hookico1
         End If
         If StillOpen(Mode.Stock) Then
-            tsddbStock.Image = (My.Resources.haltico)
+            tsddbStock.Image = My.Resources.haltico
         Else
             tsddbStock.Image = My.Resources.hookico1
         End If
         If StillOpen(Mode.Tasks) Then
-            tsddbTasks.Image = (My.Resources.haltico)
+            tsddbTasks.Image = My.Resources.haltico
         Else
             tsddbTasks.Image = My.Resources.hookico1
         End If
@@ -416,7 +416,6 @@ bogus:
         Try
             dsStores.ReadXml(Functions.GetHomeDirectory() & "/stores.xml")
 
-            Dim d = dsStores.Tables(0)
             cbStores.DataSource = view
             cbStores.DisplayMember = view.Table.Columns(0).Caption
             
@@ -478,28 +477,28 @@ bogus:
                 btnStock.Font = New Font(btnStock.Font, FontStyle.Bold)
                 If dsStock.Tables.Count > 0 Then
                     _view = New DataView(dsStock.Tables(0))
-                    dgvTasks.DataSource = (_view)
+                    dgvTasks.DataSource = _view
                     loadStock()
                 End If
             Case Mode.Orders
                 btnOrders.Font = New Font(btnOrders.Font, FontStyle.Bold)
                 If dsOrders.Tables.Count > 0 Then
                     _view = New DataView(dsOrders.Tables(0))
-                    dgvTasks.DataSource = (_view)
+                    dgvTasks.DataSource = _view
                     loadOrders()
                 End If
             Case Mode.Payments
                 btnPayments.Font = New Font(btnPayments.Font, FontStyle.Bold)
                 If dsPayments.Tables.Count > 0 Then
                     _view = New DataView(dsPayments.Tables(0))
-                    dgvTasks.DataSource = (_view)
+                    dgvTasks.DataSource = _view
                     loadPayments()
                 End If
             Case Mode.Tasks
                 btnTasks.Font = New Font(btnTasks.Font, FontStyle.Bold)
                 If dsTasks.Tables.Count > 0 Then
                     _view = New DataView(dsTasks.Tables(0))
-                    dgvTasks.DataSource = (_view)
+                    dgvTasks.DataSource = _view
                     loadTasks()
                 End If
         End Select
@@ -767,19 +766,19 @@ bogus:
         dsTasks.WriteXml(Functions.GetHomeDirectory() & "/tasks.xml", XmlWriteMode.WriteSchema)
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTasks.Click
+    Private Sub btnTasks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTasks.Click
         CurrentMode = Mode.Tasks
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOrders.Click
+    Private Sub btnOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOrders.Click
         CurrentMode = Mode.Orders
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStock.Click
+    Private Sub btnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStock.Click
         CurrentMode = Mode.Stock
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayments.Click
+    Private Sub btnPayments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayments.Click
         CurrentMode = Mode.Payments
     End Sub
 
@@ -788,7 +787,7 @@ bogus:
 
         If CurrentMode = Mode.Orders Then
 
-            updateDistributorInStautsBar()
+            updateDistributorInStatusBar()
             If e.ColumnIndex = dgvTasks.Columns("distributor").Index AndAlso e.RowIndex >= 0 Then
                 If Distributors.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' With adding allowed, the last grid row is the empty new-row placeholder.
@@ -825,7 +824,7 @@ bogus:
                     End If
 
                     dgvTasks.Update()
-                    updateDistributorInStautsBar()
+                    updateDistributorInStatusBar()
                 End If
             End If
 
@@ -1029,7 +1028,7 @@ bogus:
     ''' Mono raises no RowValidated, so this runs on CellEndEdit. It reports the column of the edited
     ''' cell, so only that one column of the row is normalized.
     ''' </summary>
-    Private Sub dgvTasks_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTasks.CellEndEdit
+    Private Sub dgvTasks_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTasks.CellEndEdit
         tmpdump()
 
         If dgvTasks.Columns(e.ColumnIndex).DataPropertyName = "actual_price" Then
@@ -1144,7 +1143,6 @@ bogus:
                 If e.RowIndex >= 0 Then
 
                     Try
-                        Dim p = 4.3
                         ' VK is parsed with the current culture and UVP with the invariant
                         ' culture. A VK above the UVP turns red. If either value fails to parse,
                         ' the cell turns green. The RowIndex check above skips the header row.
@@ -1171,15 +1169,13 @@ bogus:
         files(0) = "C:/tmp/asdf.txt"
         files(1) = "C:/tmp/asdf2.txt"
 
-        Dim arr As String() = files
-
-        Functions.tarFiles(arr, "C:/tmp/out.tar")
+        Functions.tarFiles(files, "C:/tmp/out.tar")
         Functions.compressFileGZIP("C:/tmp/out.tar", "C:/tmp/out.tar.gz")
     End Sub
 
 
     'to distributor in orders in status bar
-    Private Sub updateDistributorInStautsBar()
+    Private Sub updateDistributorInStatusBar()
 
         If CurrentMode = Mode.Orders Then
             If dgvTasks.SelectedCells.Count > 0 Then
@@ -1204,7 +1200,7 @@ bogus:
     End Sub
 
     Private Sub dgvTasks_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTasks.SelectionChanged
-        updateDistributorInStautsBar()
+        updateDistributorInStatusBar()
     End Sub
 
     'sync gui
