@@ -54,7 +54,7 @@ Public Class Synchronize
     End Sub
 
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btnSync.Click
+    Private Sub btnSync_Click(sender As System.Object, e As System.EventArgs) Handles btnSync.Click
 
         If My.Settings.Username = "" Then
             MessageBox.Show("Bitte konfiguieren Sie einen Benutzernamen und ein Passwort bevor Sie synchronisieren")
@@ -66,13 +66,12 @@ Public Class Synchronize
     End Sub
     Private Sub startSyncThread()
         RaiseEvent SyncStarted(Me, Nothing)
-        Dim currentRound As Integer = 0
         Dim url As String = Nothing
         Try
             url = My.Settings.syncBaseUrl + "/clients/getworkinground/" + My.Settings.Username + "/" + My.Settings.Passwort
             syncLog("Requesting current Round via " + url)
-            Dim scheduledDownloads As System.Data.DataSet = Functions.downloadURLByHTTPGetAndReturn(url)
-            Dim serverCurrentRound = Integer.Parse(scheduledDownloads.Tables(0).Rows(0)("round_id"))
+            Dim workingRound As System.Data.DataSet = Functions.downloadURLByHTTPGetAndReturn(url)
+            Dim serverCurrentRound = Integer.Parse(workingRound.Tables(0).Rows(0)("round_id"))
             Dim clientCurrentRound As Integer = 0
 
             Try
