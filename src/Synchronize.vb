@@ -105,10 +105,7 @@ Public Class Synchronize
         Select Case MessageBox.Show("Achtung: Wollen Sie wirklich synchronisieren? Alle Daten " + rundeName + " werden lokal gelöscht und durch die neue Runde ersetzt", "Wirklich Synchronisieren?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
                 'pass
-            Case DialogResult.Cancel
-                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
-                Exit Sub
-            Case DialogResult.No
+            Case DialogResult.Cancel, DialogResult.No
                 RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
 
@@ -165,10 +162,7 @@ Public Class Synchronize
         Select Case MessageBox.Show("Achtung: Wollen Sie wirklich synchronisieren? Alle Daten für Runde " & Main.dsRound.Tables(0).Rows(0)("description") & " werden im Webportal gelöscht und durch die Daten ersetzt, die Sie in diesem Moment hochladen möchten.", "Wirklich Synchronisieren?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
                 'pass
-            Case DialogResult.Cancel
-                RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
-                Exit Sub
-            Case DialogResult.No
+            Case DialogResult.Cancel, DialogResult.No
                 RaiseEvent SyncCompleted(Me, New SynchronizeEventArgs())
                 Exit Sub
 
